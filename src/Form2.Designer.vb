@@ -133,7 +133,7 @@ Partial Class Form2
         'SaveFileDialog1
         '
         Me.SaveFileDialog1.Filter = "Bitmap *.bmp |*.bmp|PNG File *.png|*.png|Jpg *.jpg|*.jpg"
-        Me.SaveFileDialog1.InitialDirectory = "Desktop"
+        Me.SaveFileDialog1.InitialDirectory = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop)
         Me.SaveFileDialog1.Title = "Save Snapshot..."
         '
         'PictureBox1

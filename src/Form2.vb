@@ -6,8 +6,11 @@ Public Class Form2
         Dim snapshot As New Bitmap(desktopsize.Width, desktopsize.Height, Drawing.Imaging.PixelFormat.Format32bppArgb)
         Dim g As System.Drawing.Graphics = Graphics.FromImage(snapshot)
         g.CopyFromScreen(desktopsize.X, desktopsize.Y, 0, 0, desktopsize.Size, CopyPixelOperation.SourceCopy)
-        ' This replaces the earlier snapshot in the preview.
+        g.Dispose()
+        ' This replaces the earlier snapshot in the preview, which is then released.
+        Dim earlier = PictureBox1.Image
         PictureBox1.Image = snapshot
+        If earlier IsNot Nothing Then earlier.Dispose()
     End Sub
 
     Private Sub NotifyIcon1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotifyIcon1.DoubleClick

@@ -109,6 +109,10 @@ Public Class tasks
 
         'BATTERY PERCENTAGE
 
+        ' The literals below are written with a dot, so the reading is formatted in the invariant
+        ' culture for this tick and the user's culture is put back after it.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
         If System.Windows.Forms.SystemInformation.PowerStatus.BatteryLifePercent.ToString = "1" Then
             ' BatteryLifePercent is a Single from 0 to 1, so each branch compares its text form
             ' rather than a number. A full battery prints as "1", half charge as "0.5" rather than
@@ -323,6 +327,7 @@ Public Class tasks
             Label5.Text = "1%"
         Else : Label5.Text = "NA"
         End If
+        Threading.Thread.CurrentThread.CurrentCulture = culture
 
     End Sub
 End Class

@@ -6,6 +6,7 @@ Public Class TasksTests
 
     Private ReadOnly supplies As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
     Private ReadOnly form As New tasks
+    Private ReadOnly culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
 
     Public Sub New()
         IO.Directory.CreateDirectory(supplies)
@@ -15,6 +16,7 @@ Public Class TasksTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         form.Dispose()
+        Threading.Thread.CurrentThread.CurrentCulture = culture
         Environment.SetEnvironmentVariable("TORRAREL_POWER_SUPPLY", Nothing)
         IO.Directory.Delete(supplies, True)
     End Sub
@@ -54,7 +56,9 @@ Public Class TasksTests
     <InlineData("66", "66%")>
     <InlineData("9", "9%")>
     <InlineData(Nothing, "NA")>
-    Public Sub BatteryLabelShowsTheWholePercentOrNA(ByVal capacity As String, ByVal shown As String)
+    <InlineData("57", "57%", "de-DE")>
+    Public Sub BatteryLabelShowsTheWholePercentOrNA(ByVal capacity As String, ByVal shown As String, Optional ByVal decimalComma As String = Nothing)
+        If decimalComma IsNot Nothing Then Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(decimalComma)
         form.Label5.Text = ""
         If capacity IsNot Nothing Then Supply("BAT0", "capacity", capacity)
         Assert.True(WaitFor(Function() form.Label5.Text = shown))
